@@ -1,0 +1,91 @@
+Imports MySql.Data.MySqlClient
+
+Public Module ADModule
+    '/- SESSION VALUES, SET BY THE HOST MENU BEFORE IT OPENS A SCREEN --//
+    Public sUserId As String = ""
+    Public sCompName As String = ""
+    Public sMenudesc As String = ""
+    Public sAccess As String = ""
+    Public sBranCode As String = ""
+    Public sFormpara As String = ""
+    Public sLinkDoc As String = ""
+    Public sComponentPath As String = ""
+    Public spovop_update_allow As Integer = 0
+    Public dsnCompType As String = "MYSQL"
+    Public dsnCompStr As String = ""
+
+    '/- DATE FORMATS --//
+    Public sDtFmtSave As String = "yyyy-MM-dd"
+    Public sDtFmtSaveTm As String = "yyyy-MM-dd HH:mm:ss"
+    Public sDtQuery As String = "yyyy/MM/dd"
+
+    '/- DATE PICKED IN ADPickDate --//
+    Public sPickDate As Date
+    Public SelectPickDate As Boolean
+
+    Private Function FillTable(ByVal pConnStr As String, ByVal pCmd As MySqlCommand) As DataTable
+        Dim mTable As New DataTable
+        Using mConn As New MySqlConnection(pConnStr)
+            pCmd.Connection = mConn
+            Dim mAdapter As New MySqlDataAdapter(pCmd)
+            mAdapter.Fill(mTable)
+        End Using
+        Return mTable
+    End Function
+    Public Function getdata(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As DataTable
+        Return FillTable(pConnStr, New MySqlCommand(pQuery))
+    End Function
+    Public Function getitem(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As String
+        Dim mTable As DataTable = getdata(pType, pConnStr, pQuery)
+        If mTable.Rows.Count <= 0 OrElse IsDBNull(mTable.Rows(0)(0)) Then Return ""
+        Return mTable.Rows(0)(0).ToString
+    End Function
+    Public Function exec_sql(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As String
+        Try
+            Using mConn As New MySqlConnection(pConnStr)
+                mConn.Open()
+                Dim mCmd As New MySqlCommand(pQuery, mConn)
+                mCmd.ExecuteNonQuery()
+            End Using
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+        Return ""
+    End Function
+    Public Function check_tranexist(ByVal pType As String, ByVal pConnStr As String, ByVal pTable As String, ByVal pCondition As String) As Boolean
+        Return getdata(pType, pConnStr, "select 1 from " & pTable & " where " & pCondition & " limit 1").Rows.Count > 0
+    End Function
+
+    '/- NEXT FREE DOCUMENT NUMBER: YEAR AND A ZERO-PADDED SERIAL, e.g. 2026000001 --//
+    Public Function ChckGLVno(ByVal pDate As Date, ByVal pVochType As String, ByVal pBranCode As String) As String
+        Dim mYear As String = Format(pDate, "yyyy")
+        Dim mCmd As New MySqlCommand("select max(vochno) from glmast where brancode=@brancode and vochtype=@vochtype and vochno like @vochno")
+        mCmd.Parameters.AddWithValue("@brancode", Val(pBranCode))
+        mCmd.Parameters.AddWithValue("@vochtype", pVochType)
+        mCmd.Parameters.AddWithValue("@vochno", mYear & "%")
+        Dim mTable As DataTable = FillTable(dsnCompStr, mCmd)
+        Dim mLast As String = ""
+        If Not IsDBNull(mTable.Rows(0)(0)) Then mLast = mTable.Rows(0)(0)
+        Return mYear & Format(Val(Mid(mLast, 5)) + 1, "000000")
+    End Function
+
+    '/- BROWSE LIST: RETURNS THE CHOSEN ROW'S pField, OR "" --//
+    Public Function HelpShow(ByVal pHelpCode As String, ByVal pFormName As String, ByVal pFilter As String, ByVal pField As String, ByVal pExtra As String) As String
+        Dim mCmd As New MySqlCommand
+        Select Case UCase(pHelpCode)
+            Case "VENDCODE"
+                mCmd.CommandText = "select acctcode,acctdesc from glaccts where brancode=@brancode and ctrldetl>1 order by acctcode"
+            Case "VOCHNO"
+                mCmd.CommandText = "select vochno,vochdate,corrcode from glmast where brancode=@brancode and vochtype=@vochtype order by vochno"
+                mCmd.Parameters.AddWithValue("@vochtype", pFilter)
+            Case Else
+                Return ""
+        End Select
+        mCmd.Parameters.AddWithValue("@brancode", Val(sBranCode))
+        Dim mHelp As New ADHelpShow
+        mHelp.mField = pField
+        mHelp.DataGridView1.DataSource = FillTable(dsnCompStr, mCmd)
+        If mHelp.ShowDialog() <> DialogResult.OK Then Return ""
+        Return mHelp.mResult
+    End Function
+End Module
