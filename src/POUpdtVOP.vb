@@ -606,7 +606,7 @@ Public Class POUpdtVOP
     Private Sub BAdd_Click(sender As System.Object, e As System.EventArgs) Handles BAdd.Click
         On Error Resume Next
         With DataGridView1
-            .Rows.Add(Val(DataGridView1.Rows.Count.ToString) + 1)
+            .Rows.Add(Val(DataGridView1.Rows.Count.ToString))
         End With
         On Error GoTo 0
         DataGridView1.Focus()
