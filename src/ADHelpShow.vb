@@ -3,16 +3,11 @@ Public Class ADHelpShow
     Public mResult As String = ""
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        Select Case keyData
-            Case Keys.Enter
-                SelectRow()
-                Return True
-            Case Keys.Escape
-                DialogResult = DialogResult.Cancel
-                Return True
-            Case Else
-                Return MyBase.ProcessCmdKey(msg, keyData)
-        End Select
+        If keyData = Keys.Enter Then
+            SelectRow()
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub SelectRow()
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub

@@ -40,7 +40,7 @@ Public Class Screen
         Dim open(Application.OpenForms.Count - 1) As Form
         CType(Application.OpenForms, ICollection).CopyTo(open, 0)
         For Each d As Form In open
-            If d.Modal AndAlso d.Visible AndAlso Not Answered.Contains(d) Then
+            If d.Modal AndAlso Form.ActiveForm Is d AndAlso Not Answered.Contains(d) Then
                 Answered.Add(d)
                 Dim text = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(text Is Nothing, d.Name, CStr(text.GetValue(d))))
@@ -50,14 +50,20 @@ Public Class Screen
         Next
     End Sub
 
+    '/ runs the message loop a moment, as the host's Application.Run does (DoEvents skips key preprocessing)
     Public Sub Pump()
-        For n = 1 To 5
-            Application.DoEvents()
-        Next
+        Dim loopContext As New ApplicationContext
+        Dim stopper As New Timer With {.Interval = 60}
+        AddHandler stopper.Tick, Sub()
+                                     stopper.Stop()
+                                     loopContext.ExitThread()
+                                 End Sub
+        stopper.Start()
+        Application.Run(loopContext)
     End Sub
-    Public Sub Keys(ByVal keys As String)
-        SendKeys.SendWait(keys)
-        Pump()
+    '/ real key presses to the focused window, e.g. Keys("key", "F2") or Keys("type", "-12.5"); Pump() handles them
+    Public Shared Sub Keys(ByVal command As String, ByVal keys As String)
+        Process.Start("xdotool", command & " --delay 20 -- " & keys).WaitForExit()
     End Sub
     '/ what the grid raises when a cell is clicked with the mouse
     Public Sub ClickCell(ByVal column As String, ByVal row As Integer)
@@ -94,7 +100,7 @@ Public Class Screen
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Watch.Stop()
         If Form IsNot Nothing Then Form.Dispose()
+        Watch.Stop()
     End Sub
 End Class
