@@ -40,7 +40,7 @@ Public Class Screen
         Dim open(Application.OpenForms.Count - 1) As Form
         CType(Application.OpenForms, ICollection).CopyTo(open, 0)
         For Each d As Form In open
-            If d.Modal AndAlso Form.ActiveForm Is d AndAlso Not Answered.Contains(d) Then
+            If d.Modal AndAlso System.Windows.Forms.Form.ActiveForm Is d AndAlso Not Answered.Contains(d) Then
                 Answered.Add(d)
                 Dim text = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(text Is Nothing, d.Name, CStr(text.GetValue(d))))

@@ -5,15 +5,20 @@ Public Class ScreenTests
 
     <Fact>
     Public Sub OpenShowsTitleTypeBranchAndButtonsFollowAccess()
+        Screen.Seed("2026000001", "2026-01-01")
         S.Open()
         Assert.Equal("Vendor Opening Balance @ Test Company (TESTER) Rel. 1.0.0.0", S.Form.Text)
         Assert.Equal("VOP", S.Form.vochtype.Text)
         Assert.Equal("1", S.Form.brancode.Text)
         Assert.True(S.Form.cmdNew.Enabled)
-        S.Open(access:="0111")
+        S.Open(access:="0101", linkDoc:="2026000001")
         Assert.False(S.Form.cmdNew.Enabled)
-        S.Open(updateAllow:=0)
+        Assert.True(S.Form.cmdEdt.Enabled)
+        Assert.False(S.Form.cmdDel.Enabled)
+        S.Open(updateAllow:=0, linkDoc:="2026000001")
         Assert.False(S.Form.cmdNew.Enabled)
+        Assert.False(S.Form.cmdEdt.Enabled)
+        Assert.False(S.Form.cmdDel.Enabled)
     End Sub
 
     <Fact>
