@@ -349,7 +349,7 @@ Public Class POUpdtVOP
             msgresult = MsgBox("Enter proper corresponding Code, save will not process further", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
-        If misErrors <= 0 And DataGridView1.Rows.Count <= 0 Then
+        If misErrors <= 0 And DataGridView1.Rows.Count - IIf(DataGridView1.AllowUserToAddRows, 1, 0) <= 0 Then
             pMsgbox = MsgBox("No Child Transactions exist, save will not process further", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
@@ -426,7 +426,7 @@ Public Class POUpdtVOP
                                 svochamount = Val(Replace(DataGridView1.Rows(mrow).Cells("amount").Value, ",", ""))
                             End If
                             stransdate = Now
-                            If IsDBNull(DataGridView1.Rows(mrow).Cells("refdate").Value) Then
+                            If IsDBNull(DataGridView1.Rows(mrow).Cells("refdate").Value) Or IsNothing(DataGridView1.Rows(mrow).Cells("refdate").Value) Then
                             Else
                                 stransdate = VB.Format(CDate(DataGridView1.Rows(mrow).Cells("refdate").Value), sDtQuery)
                             End If

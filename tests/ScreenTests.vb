@@ -44,6 +44,7 @@ Public Class ScreenTests
         S.AddLine("INV-1", "2025/11/30", -100.5)
         S.AddLine("INV-2", "2025/12/15", 250)
         S.AddLine("INV-3", "2025/12/16", 0)
+        S.AddLine("INV-4", Nothing, 20)
         S.Form.cmdSav.PerformClick()
 
         Assert.Equal("2026000001", S.Form.vochno.Text)
@@ -53,7 +54,7 @@ Public Class ScreenTests
         Assert.Equal("V001", mast.Rows(0)("corrcode"))
         Assert.Equal("TESTER", mast.Rows(0)("entruser"))
         Dim lines = Screen.Rows("select * from gltran where vochno='2026000001' order by tranno")
-        Assert.Equal(2, lines.Rows.Count)
+        Assert.Equal(3, lines.Rows.Count)
         Assert.Equal("D", lines.Rows(0)("drcrtype"))
         Assert.Equal(100.5D, CDec(lines.Rows(0)("dramount")))
         Assert.Equal(1, lines.Rows(0)("drcrsign"))
@@ -62,13 +63,15 @@ Public Class ScreenTests
         Assert.Equal(250D, CDec(lines.Rows(1)("cramount")))
         Assert.Equal(-1, lines.Rows(1)("drcrsign"))
         Assert.Equal("INV-2", lines.Rows(1)("refno"))
-        Assert.Equal(2, S.Form.DataGridView1.Rows.Count)
-        Assert.Equal("149.50", S.Form.TotAmount.Text)
+        Assert.Equal(Date.Today, lines.Rows(2)("refdate"))
+        Assert.Equal(Date.Today, lines.Rows(2)("vochdate"))
+        Assert.Equal(3, S.Form.DataGridView1.Rows.Count)
+        Assert.Equal("169.50", S.Form.TotAmount.Text)
         Assert.True(S.Form.cmdNew.Enabled)
     End Sub
 
     <Fact>
-    Public Sub SaveWithoutVendorCodeWarnsAndStops()
+    Public Sub SaveWithoutVendorCodeOrLinesWarnsAndStops()
         S.Open()
         S.Form.cmdNew.PerformClick()
         S.Form.corrcode.Text = ""
@@ -77,6 +80,11 @@ Public Class ScreenTests
         Assert.Equal({"Enter proper corresponding Code, save will not process further"}, S.Messages)
         Assert.Equal(0, Screen.Rows("select * from glmast").Rows.Count)
         Assert.True(S.Form.cmdSav.Enabled)
+        S.Open()
+        S.Form.cmdNew.PerformClick()
+        S.Form.cmdSav.PerformClick()
+        Assert.Equal({"Enter proper corresponding Code, save will not process further", "No Child Transactions exist, save will not process further"}, S.Messages)
+        Assert.Equal(0, Screen.Rows("select * from glmast").Rows.Count)
     End Sub
 
     <Fact>
