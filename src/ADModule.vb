@@ -32,19 +32,23 @@ Public Module ADModule
         End Using
         Return mTable
     End Function
-    Public Function getdata(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As DataTable
-        Return FillTable(pConnStr, New MySqlCommand(pQuery))
+    '/ pParams: the values that the query names as @parameters
+    Public Function getdata(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String, ByVal ParamArray pParams() As MySqlParameter) As DataTable
+        Dim mCmd As New MySqlCommand(pQuery)
+        mCmd.Parameters.AddRange(pParams)
+        Return FillTable(pConnStr, mCmd)
     End Function
     Public Function getitem(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As String
         Dim mTable As DataTable = getdata(pType, pConnStr, pQuery)
         If mTable.Rows.Count <= 0 OrElse IsDBNull(mTable.Rows(0)(0)) Then Return ""
         Return mTable.Rows(0)(0).ToString
     End Function
-    Public Function exec_sql(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As String
+    Public Function exec_sql(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String, ByVal ParamArray pParams() As MySqlParameter) As String
         Try
             Using mConn As New MySqlConnection(pConnStr)
                 mConn.Open()
                 Dim mCmd As New MySqlCommand(pQuery, mConn)
+                mCmd.Parameters.AddRange(pParams)
                 mCmd.ExecuteNonQuery()
             End Using
         Catch ex As Exception
@@ -52,8 +56,8 @@ Public Module ADModule
         End Try
         Return ""
     End Function
-    Public Function check_tranexist(ByVal pType As String, ByVal pConnStr As String, ByVal pTable As String, ByVal pCondition As String) As Boolean
-        Return getdata(pType, pConnStr, "select 1 from " & pTable & " where " & pCondition & " limit 1").Rows.Count > 0
+    Public Function check_tranexist(ByVal pType As String, ByVal pConnStr As String, ByVal pTable As String, ByVal pCondition As String, ByVal ParamArray pParams() As MySqlParameter) As Boolean
+        Return getdata(pType, pConnStr, "select 1 from " & pTable & " where " & pCondition & " limit 1", pParams).Rows.Count > 0
     End Function
 
     '/- NEXT FREE DOCUMENT NUMBER: YEAR AND A ZERO-PADDED SERIAL, e.g. 2026000001 --//

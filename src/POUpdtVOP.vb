@@ -144,8 +144,8 @@ Public Class POUpdtVOP
         vochno.Text = ""
 
     End Sub
-    Private Function QuoteSql(ByVal value As String) As String
-        Return Replace(value, "'", "''")
+    Private Function SqlParams() As MySqlParameter()
+        Return {New MySqlParameter("@vochtype", vochtype.Text), New MySqlParameter("@vochno", vochno.Text), New MySqlParameter("@corrcode", corrcode.Text), New MySqlParameter("@userid", sUserId)}
     End Function
     Private Sub InitReco()
         If AddMode = Empty Then
@@ -153,8 +153,8 @@ Public Class POUpdtVOP
             AddMode = Empty
             Dim MyChk As DataTable
             If Len(Trim(vochno.Text)) > 0 Then
-                mQuery = "Select vochtype,vochno,vochdate From glmast where brancode=" & Val(brancode.Text) & " and vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                MyChk = getdata(dsnCompType, dsnCompStr, mQuery)
+                mQuery = "Select vochtype,vochno,vochdate From glmast where brancode=" & Val(brancode.Text) & " and vochtype=@vochtype and vochno=@vochno "
+                MyChk = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If MyChk.Rows.Count >= 1 Then
                     CurRec = Null
                 End If
@@ -182,8 +182,8 @@ Public Class POUpdtVOP
 
             ElseIf Len(Trim(vochno.Text)) > 0 Then
                 mQuery = "Select * from glmast where brancode=" & Val(brancode.Text) & " " _
-                    & "and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                myDs = getdata(dsnCompType, dsnCompStr, mQuery)
+                    & "and  vochtype=@vochtype and vochno=@vochno "
+                myDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If myDs.Rows.Count >= 1 Then
                     If IsDBNull(myDs.Rows(0)("isCancel")) Then
                         isCancel.Visible = False
@@ -222,8 +222,8 @@ Public Class POUpdtVOP
         End If
         corrdesc.Text = ""
         If Not Len(Trim(corrcode.Text)) = 0 Then
-            mQuery = "Select * from glaccts where brancode=" & Val(brancode.Text) & " and acctcode='" & Replace(corrcode.Text, "'", "''") & "' "
-            AcctDs = getdata(dsnCompType, dsnCompStr, mQuery)
+            mQuery = "Select * from glaccts where brancode=" & Val(brancode.Text) & " and acctcode=@corrcode "
+            AcctDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
             If AcctDs.Rows.Count >= 1 Then
                 corrdesc.Text = IIf(IsDBNull(AcctDs.Rows(0)("acctdesc")), "", AcctDs.Rows(0)("acctdesc"))
             End If
@@ -293,6 +293,7 @@ Public Class POUpdtVOP
         TabControl1.SelectedTab = TabPage1
 
         If AddMode = Empty Then
+            misErrors = Empty
             If misErrors > 0 Then Exit Sub
             msgresult = MsgBox("Are You Sure, Delete this document ?", MsgBoxStyle.YesNo, "Question")
 
@@ -302,19 +303,19 @@ Public Class POUpdtVOP
 
                 mQuery = "Update glmast set "
                 mQuery = mQuery & "iscancel=1,"
-                mQuery = mQuery + "cancuser='" & QuoteSql(sUserId) & "',"
+                mQuery = mQuery + "cancuser=@userid,"
                 mQuery = mQuery + "cancdate='" & VB.Format(VB.Now, sDtFmtSaveTm) & "' "
-                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If Len(Trim(mErrMessage)) <= 0 Then
                     mQuery = "update gltran set iscancel=1 "
-                    mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                    mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 End If
                 If Len(Trim(mErrMessage)) <= 0 Then
                     mQuery = "update gltranlink set iscancel=1 "
-                    mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                    mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 End If
                 If Len(Trim(mErrMessage)) > 0 Then
                     misErrors = misErrors + 1
@@ -341,6 +342,7 @@ Public Class POUpdtVOP
         Dim mrow As Integer
         Dim svochamount As Double
         Dim stransdate As Date
+        Dim mParams As New List(Of MySqlParameter)
 
         RefrTotal()
 
@@ -372,19 +374,19 @@ Public Class POUpdtVOP
             If CurRec <= 0 Or Len(Trim(vochno.Text)) <= 0 Or vochno.Text = "**NEW**" Then
                 vochno.Text = ChckGLVno(mVochDate, vochtype.Text, brancode.Text)
             End If
-            mQuery = "brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(Trim(vochtype.Text)) & "' "
-            mQuery = mQuery & "and vochno='" & QuoteSql(Trim(vochno.Text)) & "' "
+            mQuery = "brancode=" & Val(brancode.Text) & " and  vochtype=trim(@vochtype) "
+            mQuery = mQuery & "and vochno=trim(@vochno) "
 
-            If check_tranexist(dsnCompType, dsnCompStr, "glmast", mQuery) = True Then
+            If check_tranexist(dsnCompType, dsnCompStr, "glmast", mQuery, SqlParams()) = True Then
 
             Else
                 mQuery = "Insert Into glmast(brancode,vochtype,vochno," _
                     & "iscancel,cancuser,cancdate,entruser,entrdate) "
-                mQuery = mQuery & "Values(" & Val(brancode.Text) & ",'" & QuoteSql(vochtype.Text) & "'," _
-                    & "'" & QuoteSql(Trim(vochno.Text)) & "',"
-                mQuery = mQuery & "0,'','','" & QuoteSql(sUserId) & "','" & VB.Format(Now, "yyyyMMdd HH:mm") & "'"
+                mQuery = mQuery & "Values(" & Val(brancode.Text) & ",@vochtype," _
+                    & "trim(@vochno),"
+                mQuery = mQuery & "0,'','',@userid,'" & VB.Format(Now, "yyyyMMdd HH:mm") & "'"
                 mQuery = mQuery & ")"
-                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If Len(Trim(mErrMessage)) <= 0 Then
                     CurRec = Null
                 Else
@@ -396,12 +398,12 @@ Public Class POUpdtVOP
 
                 mQuery = "Update glmast Set "
                 mQuery = mQuery & "vochdate='" & VB.Format(mVochDate, sDtFmtSave).ToString & "',"
-                mQuery = mQuery & "corrcode='" & Replace(corrcode.Text, "'", "''") & "',"
+                mQuery = mQuery & "corrcode=@corrcode,"
                 mQuery = mQuery & "iscancel=0,cancuser='',cancdate=null,"
-                mQuery = mQuery & "updtuser='" & QuoteSql(sUserId) & "',"
+                mQuery = mQuery & "updtuser=@userid,"
                 mQuery = mQuery + "updtdate='" & VB.Format(Now, "yyyyMMdd HH:mm") & "' "
-                mQuery = mQuery & "where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                mQuery = mQuery & "where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If Len(Trim(mErrMessage)) > 0 Then
                     MsgBox(mQuery & " - " & mErrMessage)
                     Exit Sub
@@ -436,10 +438,11 @@ Public Class POUpdtVOP
                             TmpStr = TmpStr & "vochdate,acctcode,refno,refdate,remarks,amount,drcrtype,drcrsign,"
                             TmpStr = TmpStr & "dramount,cramount,acctcorr,"
                             TmpStr = TmpStr & "iscancel) "
-                            TmpStr = TmpStr & "Values(" & Val(brancode.Text) & ",'" & QuoteSql(vochtype.Text) & "','" & QuoteSql(vochno.Text) & "'," & mtranno & ","
+                            TmpStr = TmpStr & "Values(" & Val(brancode.Text) & ",@vochtype,@vochno," & mtranno & ","
                             TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave).ToString & "',"
-                            TmpStr = TmpStr & "'" & Trim(Replace(corrcode.Text, "'", "''")) & "',"
-                            TmpStr = TmpStr & "'" & Trim(Replace(DataGridView1.Rows(mrow).Cells("refno").Value, "'", "")) & "',"
+                            TmpStr = TmpStr & "trim(@corrcode),"
+                            TmpStr = TmpStr & "@refno" & mtranno & ","
+                            mParams.Add(New MySqlParameter("@refno" & mtranno, Trim(Replace(DataGridView1.Rows(mrow).Cells("refno").Value, "'", ""))))
                             TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave).ToString & "',"
                             TmpStr = TmpStr & "'TO RECORD OPENING BALANCE',"
                             TmpStr = TmpStr & "" & Math.Abs(svochamount) & ","
@@ -464,14 +467,15 @@ Public Class POUpdtVOP
 
             If Len(Trim(TmpStr)) > 0 Then
                 mQuery = "update gltran set iscancel=1 "
-                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If Len(Trim(mErrMessage)) > 0 Then
                     MsgBox(mQuery & " - " & mErrMessage)
                     Exit Sub
                 End If
                 If Len(Trim(mErrMessage)) <= 0 Then
-                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, TmpStr)
+                    mParams.AddRange(SqlParams())
+                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, TmpStr, mParams.ToArray)
                     If Len(Trim(mErrMessage)) > 0 Then
                         MsgBox(TmpStr & " - " & mErrMessage)
                         Exit Sub
@@ -479,8 +483,8 @@ Public Class POUpdtVOP
                 End If
                 If Len(Trim(mErrMessage)) <= 0 Then
                     mQuery = "Delete From gltran Where iscancel=1 "
-                    mQuery = mQuery & "and brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                    mQuery = mQuery & "and brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                     If Len(Trim(mErrMessage)) > 0 Then
                         MsgBox(mQuery & " - " & mErrMessage)
                         Exit Sub
@@ -490,16 +494,16 @@ Public Class POUpdtVOP
 
             If Len(Trim(mErrMessage)) <= 0 Then
                 mQuery = "update gltranlink set iscancel=1 "
-                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                mQuery = mQuery & "Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                 If Len(Trim(mErrMessage)) > 0 Then
                     MsgBox(mQuery & " - " & mErrMessage)
                     Exit Sub
                 End If
                 If Len(Trim(mErrMessage)) <= 0 Then
                     mQuery = "Delete From gltranlink Where iscancel=1 "
-                    mQuery = mQuery & "and brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno='" & QuoteSql(vochno.Text) & "' "
-                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+                    mQuery = mQuery & "and brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno=@vochno "
+                    mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery, SqlParams())
                     If Len(Trim(mErrMessage)) > 0 Then
                         MsgBox(mQuery & " - " & mErrMessage)
                         Exit Sub
@@ -533,9 +537,9 @@ Public Class POUpdtVOP
         Dim myDs As DataTable
         Dim TmpStr As String
         TmpStr = ""
-        mQuery = "select max(vochno) as vochno From glmast Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno<'" & _
-            QuoteSql(vochno.Text) & "' "
-        myDs = getdata(dsnCompType, dsnCompStr, mQuery)
+        mQuery = "select max(vochno) as vochno From glmast Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno<" & _
+            "@vochno "
+        myDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
         If myDs.Rows.Count <= 0 Then
         Else
             TmpStr = IIf(IsDBNull(myDs.Rows(0)("vochno")), "", myDs.Rows(0)("vochno"))
@@ -551,9 +555,9 @@ Public Class POUpdtVOP
         Dim myDs As DataTable
         Dim TmpStr As String
         TmpStr = ""
-        mQuery = "select min(vochno) as vochno From glmast Where brancode=" & Val(brancode.Text) & " and  vochtype='" & QuoteSql(vochtype.Text) & "' and vochno>'" & _
-            QuoteSql(vochno.Text) & "' "
-        myDs = getdata(dsnCompType, dsnCompStr, mQuery)
+        mQuery = "select min(vochno) as vochno From glmast Where brancode=" & Val(brancode.Text) & " and  vochtype=@vochtype and vochno>" & _
+            "@vochno "
+        myDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
         If myDs.Rows.Count <= 0 Then
         Else
             TmpStr = IIf(IsDBNull(myDs.Rows(0)("vochno")), "", myDs.Rows(0)("vochno"))
@@ -581,8 +585,8 @@ Public Class POUpdtVOP
             corrdesc.Text = ""
             If Not Len(Trim(corrcode.Text)) = 0 Then
                 Dim myDs As DataTable
-                mQuery = "Select * from glaccts where brancode=" & Val(brancode.Text) & " and acctcode='" & Replace(corrcode.Text, "'", "''") & "' "
-                myDs = getdata(dsnCompType, dsnCompStr, mQuery)
+                mQuery = "Select * from glaccts where brancode=" & Val(brancode.Text) & " and acctcode=@corrcode "
+                myDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
 
                 If myDs.Rows.Count >= 1 Then
                     corrdesc.Text = IIf(IsDBNull(myDs.Rows(0)("acctdesc")), "", myDs.Rows(0)("acctdesc"))
@@ -719,9 +723,9 @@ Public Class POUpdtVOP
             mQuery = mQuery & "From (gltran b "
             mQuery = mQuery & "left join glaccts c on c.brancode=b.brancode and c.acctcode=b.acctcode) "
             mQuery = mQuery & "where (b.iscancel is null or b.iscancel<=0) "
-            mQuery = mQuery & "and b.brancode=" & Val(brancode.Text) & " and b.vochtype='" & QuoteSql(vochtype.Text) & "' and b.vochno='" & QuoteSql(vochno.Text) & "' "
+            mQuery = mQuery & "and b.brancode=" & Val(brancode.Text) & " and b.vochtype=@vochtype and b.vochno=@vochno "
             mQuery = mQuery & "order by b.tranno "
-            myDs = getdata(dsnCompType, dsnCompStr, mQuery)
+            myDs = getdata(dsnCompType, dsnCompStr, mQuery, SqlParams())
             mtranno = 0
             For mrow = 0 To myDs.Rows.Count - 1
                 If Not IsDBNull(myDs.Rows(mrow)("acctcode")) Then
@@ -859,12 +863,12 @@ Public Class POUpdtVOP
         TmpStr = TmpStr & "left join glaccts c on c.brancode=b.brancode and c.acctcode=b.acctcode ) "
         TmpStr = TmpStr & "left join glaccts d on d.brancode=a.brancode and d.acctcode=a.corrcode ) "
         TmpStr = TmpStr & "left join glprojects e on e.projcode=b.projcode ) "
-        TmpStr = TmpStr & "where (b.iscancel is null or b.iscancel<=0) and b.vochtype='" & QuoteSql(vochtype.Text) & "' "
-        TmpStr = TmpStr & "and b.brancode=" & Val(brancode.Text) & " and b.vochno='" & QuoteSql(vochno.Text) & "' "
+        TmpStr = TmpStr & "where (b.iscancel is null or b.iscancel<=0) and b.vochtype=@vochtype "
+        TmpStr = TmpStr & "and b.brancode=" & Val(brancode.Text) & " and b.vochno=@vochno "
         TmpStr = TmpStr & "and b.acctcode<>a.corrcode "
         TmpStr = TmpStr & "order by b.tranno "
         myDs = New DataTable("RptTable")
-        myDs = getdata(dsnCompType, dsnCompStr, TmpStr)
+        myDs = getdata(dsnCompType, dsnCompStr, TmpStr, SqlParams())
         If myDs.Rows.Count <= 0 Then
             Me.Cursor = Cursors.Default
             MsgBox("Data not exist for selected criteria")

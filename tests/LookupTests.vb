@@ -58,6 +58,12 @@ Public Class LookupTests
         Screen.Keys("key", "F2")
         S.Pump()
         Assert.Equal("V001", S.Form.corrcode.Text)
+
+        Screen.Exec("insert into glaccts values (1,'V\\01','Vendor Backslash',2)")
+        S.Form.corrcode.Text = "V\01"
+        S.Form.DataGridView1.Focus()
+        S.Pump()
+        Assert.Equal("Vendor Backslash", S.Form.corrdesc.Text)
     End Sub
 
     <Fact>

@@ -44,7 +44,7 @@ Public Class ScreenTests
         S.AddLine("INV-1", "2025/11/30", -100.5)
         S.AddLine("INV-2", "2025/12/15", 250)
         S.AddLine("INV-3", "2025/12/16", 0)
-        S.AddLine("INV-4", Nothing, 20)
+        S.AddLine("INV\4", Nothing, 20)
         S.Form.cmdSav.PerformClick()
 
         Assert.Equal("2026000001", S.Form.vochno.Text)
@@ -65,6 +65,7 @@ Public Class ScreenTests
         Assert.Equal("INV-2", lines.Rows(1)("refno"))
         Assert.Equal(Date.Today, lines.Rows(2)("refdate"))
         Assert.Equal(Date.Today, lines.Rows(2)("vochdate"))
+        Assert.Equal("INV\4", lines.Rows(2)("refno"))
         Assert.Equal(3, S.Form.DataGridView1.Rows.Count)
         Assert.Equal("169.50", S.Form.TotAmount.Text)
         Assert.True(S.Form.cmdNew.Enabled)
@@ -147,6 +148,13 @@ Public Class ScreenTests
         S.Form.cmdDel.PerformClick()
         Assert.Equal(0, Screen.Rows("select iscancel from glmast").Rows(0)(0))
 
+        sUserId = New String("U"c, 21)
+        S.Answer(DialogResult.Yes)
+        S.Form.cmdDel.PerformClick()
+        Assert.StartsWith("Cancellation Failed ...... Data too long", S.Messages(2))
+        Assert.Equal(0, Screen.Rows("select iscancel from glmast").Rows(0)(0))
+
+        sUserId = "TESTER"
         S.Answer(DialogResult.Yes)
         S.Form.cmdDel.PerformClick()
         Dim mast = Screen.Rows("select * from glmast").Rows(0)
@@ -155,7 +163,7 @@ Public Class ScreenTests
         Assert.StartsWith(Format(Now, "yyyy-MM-dd"), mast("cancdate"))
         Assert.Equal(1, Screen.Rows("select iscancel from gltran").Rows(0)(0))
         Assert.Equal(1, Screen.Rows("select iscancel from gltranlink").Rows(0)(0))
-        Assert.Equal("Document Cancelled Seccessfully!", S.Messages(2))
+        Assert.Equal("Document Cancelled Seccessfully!", S.Messages(4))
 
         S.Open(linkDoc:="2026000001")
         Assert.True(S.Form.isCancel.Visible)
