@@ -77,12 +77,12 @@ Public Class POUpdtVOP
     End Function
 
     '/*** FORM RELATED ROUTINES ***/
-    Private Sub GLChrtCtrl_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub POUpdtVOP_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         Dim scr As Rectangle = Screen.FromControl(Me).WorkingArea
         Top = scr.Top + CInt(scr.Height / 2 - Height / 2)
         Left = scr.Left + CInt(scr.Width / 2 - Width / 2)
     End Sub
-    Private Sub POUpdtPUR_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub POUpdtVOP_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim xVersion As String = ""
         Dim myFile As String = Me.[GetType]().Assembly.GetName().Name
         myFile += ".dll"
