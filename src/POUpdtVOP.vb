@@ -43,7 +43,7 @@ Public Class POUpdtVOP
         Select Case X
             Case Keys.Enter
                 Dim tName As String
-                tName = ActiveControl.GetType.Name.Trim.ToString.ToUpper()
+                tName = ActiveControl.GetType.Name.Trim.ToUpper()
                 Select Case tName
                     Case "NumericUpDown".ToUpper
                         SendKeys.Send("{tab}")
@@ -87,7 +87,7 @@ Public Class POUpdtVOP
         Dim myFile As String = Me.[GetType]().Assembly.GetName().Name
         myFile += ".dll"
         If System.IO.File.Exists(sComponentPath & "\" & myFile) Then
-            Dim xInfo As Object = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & myFile)
+            Dim xInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & myFile)
             xVersion = xInfo.FileVersion.ToString
         End If
 
@@ -214,7 +214,6 @@ Public Class POUpdtVOP
                     XDate = VB.Format(myDs.Rows(0)("vochdate"), "yyyyMMdd")
                     TmpStr = "0"
 
-                    TmpStr = "0"
                     TmpStr = getitem(dsnCompType, dsnCompStr, "select '1' from adposting where left(postdate,8)>='" & XDate & "' ")
                     If Val(TmpStr) >= 1 Then islocked.Visible = True
                 End If
@@ -397,7 +396,7 @@ Public Class POUpdtVOP
             If Len(Trim(mErrMessage)) <= 0 Then
 
                 mQuery = "Update glmast Set "
-                mQuery = mQuery & "vochdate='" & VB.Format(mVochDate, sDtFmtSave).ToString & "',"
+                mQuery = mQuery & "vochdate='" & VB.Format(mVochDate, sDtFmtSave) & "',"
                 mQuery = mQuery & "corrcode=@corrcode,"
                 mQuery = mQuery & "iscancel=0,cancuser='',cancdate=null,"
                 mQuery = mQuery & "updtuser=@userid,"
@@ -439,11 +438,11 @@ Public Class POUpdtVOP
                             TmpStr = TmpStr & "dramount,cramount,acctcorr,"
                             TmpStr = TmpStr & "iscancel) "
                             TmpStr = TmpStr & "Values(" & Val(brancode.Text) & ",@vochtype,@vochno," & mtranno & ","
-                            TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave).ToString & "',"
+                            TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave) & "',"
                             TmpStr = TmpStr & "trim(@corrcode),"
                             TmpStr = TmpStr & "@refno" & mtranno & ","
                             mParams.Add(New MySqlParameter("@refno" & mtranno, Trim(Replace(DataGridView1.Rows(mrow).Cells("refno").Value, "'", ""))))
-                            TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave).ToString & "',"
+                            TmpStr = TmpStr & "'" & VB.Format(stransdate, sDtFmtSave) & "',"
                             TmpStr = TmpStr & "'TO RECORD OPENING BALANCE',"
                             TmpStr = TmpStr & "" & Math.Abs(svochamount) & ","
                             If svochamount <= 0 Then
@@ -867,7 +866,6 @@ Public Class POUpdtVOP
         TmpStr = TmpStr & "and b.brancode=" & Val(brancode.Text) & " and b.vochno=@vochno "
         TmpStr = TmpStr & "and b.acctcode<>a.corrcode "
         TmpStr = TmpStr & "order by b.tranno "
-        myDs = New DataTable("RptTable")
         myDs = getdata(dsnCompType, dsnCompStr, TmpStr, SqlParams())
         If myDs.Rows.Count <= 0 Then
             Me.Cursor = Cursors.Default
