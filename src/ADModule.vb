@@ -23,20 +23,16 @@ Public Module ADModule
     Public sPickDate As Date
     Public SelectPickDate As Boolean
 
-    Private Function FillTable(ByVal pConnStr As String, ByVal pCmd As MySqlCommand) As DataTable
+    '/ pParams: the values that the query names as @parameters
+    Public Function getdata(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String, ByVal ParamArray pParams() As MySqlParameter) As DataTable
         Dim mTable As New DataTable
         Using mConn As New MySqlConnection(pConnStr)
-            pCmd.Connection = mConn
-            Dim mAdapter As New MySqlDataAdapter(pCmd)
+            Dim mCmd As New MySqlCommand(pQuery, mConn)
+            mCmd.Parameters.AddRange(pParams)
+            Dim mAdapter As New MySqlDataAdapter(mCmd)
             mAdapter.Fill(mTable)
         End Using
         Return mTable
-    End Function
-    '/ pParams: the values that the query names as @parameters
-    Public Function getdata(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String, ByVal ParamArray pParams() As MySqlParameter) As DataTable
-        Dim mCmd As New MySqlCommand(pQuery)
-        mCmd.Parameters.AddRange(pParams)
-        Return FillTable(pConnStr, mCmd)
     End Function
     Public Function getitem(ByVal pType As String, ByVal pConnStr As String, ByVal pQuery As String) As String
         Dim mTable As DataTable = getdata(pType, pConnStr, pQuery)
@@ -63,11 +59,8 @@ Public Module ADModule
     '/- NEXT FREE DOCUMENT NUMBER: YEAR AND A ZERO-PADDED SERIAL, e.g. 2026000001 --//
     Public Function ChckGLVno(ByVal pDate As Date, ByVal pVochType As String, ByVal pBranCode As String) As String
         Dim mYear As String = Format(pDate, "yyyy")
-        Dim mCmd As New MySqlCommand("select max(vochno) from glmast where brancode=@brancode and vochtype=@vochtype and vochno like @vochno")
-        mCmd.Parameters.AddWithValue("@brancode", Val(pBranCode))
-        mCmd.Parameters.AddWithValue("@vochtype", pVochType)
-        mCmd.Parameters.AddWithValue("@vochno", mYear & "%")
-        Dim mTable As DataTable = FillTable(dsnCompStr, mCmd)
+        Dim mTable As DataTable = getdata(dsnCompType, dsnCompStr, "select max(vochno) from glmast where brancode=@brancode and vochtype=@vochtype and vochno like @vochno",
+            New MySqlParameter("@brancode", Val(pBranCode)), New MySqlParameter("@vochtype", pVochType), New MySqlParameter("@vochno", mYear & "%"))
         Dim mLast As String = ""
         If Not IsDBNull(mTable.Rows(0)(0)) Then mLast = mTable.Rows(0)(0)
         Return mYear & Format(Val(Mid(mLast, 5)) + 1, "000000")
@@ -75,20 +68,18 @@ Public Module ADModule
 
     '/- BROWSE LIST: RETURNS THE CHOSEN ROW'S pField, OR "" --//
     Public Function HelpShow(ByVal pHelpCode As String, ByVal pFormName As String, ByVal pFilter As String, ByVal pField As String, ByVal pExtra As String) As String
-        Dim mCmd As New MySqlCommand
+        Dim mQuery As String
         Select Case UCase(pHelpCode)
             Case "VENDCODE"
-                mCmd.CommandText = "select acctcode,acctdesc from glaccts where brancode=@brancode and ctrldetl>1 order by acctcode"
+                mQuery = "select acctcode,acctdesc from glaccts where brancode=@brancode and ctrldetl>1 order by acctcode"
             Case "VOCHNO"
-                mCmd.CommandText = "select vochno,vochdate,corrcode from glmast where brancode=@brancode and vochtype=@vochtype order by vochno"
-                mCmd.Parameters.AddWithValue("@vochtype", pFilter)
+                mQuery = "select vochno,vochdate,corrcode from glmast where brancode=@brancode and vochtype=@vochtype order by vochno"
             Case Else
                 Return ""
         End Select
-        mCmd.Parameters.AddWithValue("@brancode", Val(sBranCode))
         Dim mHelp As New ADHelpShow
         mHelp.mField = pField
-        mHelp.DataGridView1.DataSource = FillTable(dsnCompStr, mCmd)
+        mHelp.DataGridView1.DataSource = getdata(dsnCompType, dsnCompStr, mQuery, New MySqlParameter("@brancode", Val(sBranCode)), New MySqlParameter("@vochtype", pFilter))
         If mHelp.ShowDialog() <> DialogResult.OK Then Return ""
         Return mHelp.mResult
     End Function
