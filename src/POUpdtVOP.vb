@@ -292,8 +292,6 @@ Public Class POUpdtVOP
         TabControl1.SelectedTab = TabPage1
 
         If AddMode = Empty Then
-            misErrors = Empty
-            If misErrors > 0 Then Exit Sub
             msgresult = MsgBox("Are You Sure, Delete this document ?", MsgBoxStyle.YesNo, "Question")
 
             If msgresult = MsgBoxResult.Yes Then
